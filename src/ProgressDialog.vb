@@ -216,9 +216,9 @@ Public Class ProgressDialog
     ''' <remarks></remarks>
     Private Sub ucTryCancel_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        ' The designer places the bar panel beside the dial; this stacks them so either shows in
-        ' the same place.
-        BarPanel.Location = CirclePanel.Location
+        ' The designer places the bar panel beside the dial and shows both; UpdateLayout stacks
+        ' them so either shows in the same place, and shows only the one that the layout picks.
+        UpdateLayout()
 
         Me.BringToFront()
 
