@@ -159,7 +159,7 @@ Public Class ProgressDialog
                             ' Floored percentage, e.g. 5 of 12 gives 41.67, shown as "41%". In
                             ' dial mode the bar and its text are not updated, so they go stale
                             ' until a value is set in bar mode.
-                            CircularProgressBar_ValueChanged(CInt(Int((value * 100 / mMaximum))))
+                            CircularProgressBar_ValueChanged(CInt(Int((CLng(value) * 100 / mMaximum))))
                         Else
                             CircularProgressBar_ValueChanged(0)
                         End If
@@ -230,11 +230,12 @@ Public Class ProgressDialog
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub CancelButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CancelButton.Click
-        ' Stays disabled until Start, so each run raises the event at most once.
+        ' Stays disabled until Start, so each run raises the event at most once, unless a handler
+        ' refuses the cancel by setting Cancel to False.
         Me.CancelButton.Enabled = False
-        ' The literal is passed through a temporary, so a handler's change to Cancel is not read
-        ' back here.
-        RaiseEvent CancelRequested(True)
+        Dim Cancel As Boolean = True
+        RaiseEvent CancelRequested(Cancel)
+        If Not Cancel Then Me.CancelButton.Enabled = True
     End Sub
     ''' <summary>
     ''' 初始化控件显示位置
