@@ -63,10 +63,10 @@ Public Class ProgressDialog
     ''' <remarks></remarks>
     Public Property CancelPanelVisible() As Boolean
         Get
-            Return mCancel
+            Return mCancelPanelVisible
         End Get
         Set(ByVal value As Boolean)
-            mCancel = value
+            mCancelPanelVisible = value
             UpdateLayout()
         End Set
     End Property
@@ -78,10 +78,10 @@ Public Class ProgressDialog
     ''' <remarks></remarks>
     Public Property IsRunning() As Boolean
         Get
-            Return mCancelPressed
+            Return mIsRunning
         End Get
         Set(ByVal value As Boolean)
-            mCancelPressed = value
+            mIsRunning = value
             CircularProgress.IsRunning = value
         End Set
     End Property
@@ -195,8 +195,8 @@ Public Class ProgressDialog
 
     Private mForm As Form
     Private mLayoutMode As LayoutStyle = LayoutStyle.Circle
-    Private mCancel As Boolean = False
-    Private mCancelPressed As Boolean = False
+    Private mCancelPanelVisible As Boolean = False
+    Private mIsRunning As Boolean = False
 
     ''' <summary>
     ''' Must match the Maximum of both progress controls set in the designer, or the range check and
