@@ -159,9 +159,9 @@ Public Class ProgressDialog
                             ' Floored percentage, e.g. 5 of 12 gives 41.67, shown as "41%". In
                             ' dial mode the bar and its text are not updated, so they go stale
                             ' until a value is set in bar mode.
-                            CircularProgressBar_ValueChanged(CInt(Int((CLng(value) * 100 / mMaximum))))
+                            ShowBarPercentage(CInt(Int((CLng(value) * 100 / mMaximum))))
                         Else
-                            CircularProgressBar_ValueChanged(0)
+                            ShowBarPercentage(0)
                         End If
                     Catch ex As Exception
                     End Try
@@ -214,7 +214,7 @@ Public Class ProgressDialog
     ''' 初始化添加后，设置显示模式,并显示控件
     ''' </summary>
     ''' <remarks></remarks>
-    Private Sub ucTryCancel_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub ProgressDialog_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' The designer places the bar panel beside the dial and shows both; UpdateLayout stacks
         ' them so either shows in the same place, and shows only the one that the layout picks.
@@ -280,7 +280,7 @@ Public Class ProgressDialog
     ''' </summary>
     ''' <param name="percent"></param>
     ''' <remarks></remarks>
-    Private Sub CircularProgressBar_ValueChanged(ByVal percent As Integer)
+    Private Sub ShowBarPercentage(ByVal percent As Integer)
         BarProgress.Text = percent.ToString & "%"
     End Sub
 #End Region
