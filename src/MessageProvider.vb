@@ -29,13 +29,13 @@ Public Class MessageProvider
                 ' The Extended dialect ignores messageId, so every id returns the same text.
                 Return StringResources.GetText(949)
             Case Dialect.Alternate
-                Return CStr(GetAlternateMessage(messageId))
+                Return GetAlternateMessage(messageId)
             Case Else
-                Return CStr(GetStandardMessage(messageId))
+                Return GetStandardMessage(messageId)
         End Select
     End Function
 
-    Private Function GetStandardMessage(ByVal messageId As Integer) As Object
+    Private Function GetStandardMessage(ByVal messageId As Integer) As String
         Select Case messageId
             Case 1
                 Return StringResources.GetText(978)
@@ -70,7 +70,7 @@ Public Class MessageProvider
                 Return StringResources.GetText(1753)
         End Select
     End Function
-    Private Function GetAlternateMessage(ByVal messageId As Integer) As Object
+    Private Function GetAlternateMessage(ByVal messageId As Integer) As String
         Select Case messageId
             Case 1
                 Return StringResources.GetText(1760)
