@@ -159,7 +159,7 @@ Public Class ProgressDialog
                             ' Floored percentage, e.g. 5 of 12 gives 41.67, shown as "41%". In
                             ' dial mode the bar and its text are not updated, so they go stale
                             ' until a value is set in bar mode.
-                            ShowBarPercentage(CInt(Int((CLng(value) * 100 / mMaximum))))
+                            ShowBarPercentage(CInt(Int(CLng(value) * 100 / mMaximum)))
                         Else
                             ShowBarPercentage(0)
                         End If
