@@ -22,7 +22,7 @@ Public Class ProgressDialog
     End Enum
 #End Region
 
-#Region " Event++++"
+#Region " Event "
     Public Delegate Sub CancelRequestedHandler(ByRef Cancel As Boolean)
 
     Public Event CancelRequested As CancelRequestedHandler
@@ -191,7 +191,7 @@ Public Class ProgressDialog
 
 #End Region
 
-#Region " member viariable+++"
+#Region " member variable "
 
     Private mForm As Form
     Private mLayoutMode As LayoutStyle = LayoutStyle.Circle
